@@ -1,0 +1,6 @@
+Imports EasyZC4RTD.Controlli
+
+Partial Class Procedura_guidata
+    Inherits System.Windows.Forms.Form
+
+End Class
