@@ -520,8 +520,6 @@ Partial Public Class Procedura_guidata
                 nuovaTab()
             End If
 
-            If mCom.Serial_isOpen Then mCom.Serial_Close()
-
             Dim w() As Integer = New Integer(0 To -1) {}
             pBarReading.Value = 0
 
@@ -562,7 +560,7 @@ Partial Public Class Procedura_guidata
             Dim misura As Single
             misura = getFloat(w, 1)
             If (w(7) = 0) Then
-                TextBoxMisuraFloat1.Text = (String.Format("{0:0.00}", misura)) + " �C"
+                TextBoxMisuraFloat1.Text = (String.Format("{0:0.00}", misura)) + " °C"
             Else
                 TextBoxMisuraFloat1.Text = (String.Format("{0:0.00}", misura)) + " OHM"
             End If
@@ -591,7 +589,7 @@ Partial Public Class Procedura_guidata
             End If
             misura = getFloat(w, 1)
             If (w(7) = 0) Then
-                TextBoxMisuraFloat2.Text = (String.Format("{0:0.00}", misura)) + " �C"
+                TextBoxMisuraFloat2.Text = (String.Format("{0:0.00}", misura)) + " °C"
             Else
                 TextBoxMisuraFloat2.Text = (String.Format("{0:0.00}", misura)) + " OHM"
             End If
@@ -621,7 +619,7 @@ Partial Public Class Procedura_guidata
             End If
             misura = getFloat(w, 1)
             If (w(7) = 0) Then
-                TextBoxMisuraFloat3.Text = (String.Format("{0:0.00}", misura)) + " �C"
+                TextBoxMisuraFloat3.Text = (String.Format("{0:0.00}", misura)) + " °C"
             Else
                 TextBoxMisuraFloat3.Text = (String.Format("{0:0.00}", misura)) + " OHM"
             End If
@@ -651,7 +649,7 @@ Partial Public Class Procedura_guidata
 
             misura = getFloat(w, 1)
             If (w(7) = 0) Then
-                TextBoxMisuraFloat4.Text = (String.Format("{0:0.00}", misura)) + " �C"
+                TextBoxMisuraFloat4.Text = (String.Format("{0:0.00}", misura)) + " °C"
             Else
                 TextBoxMisuraFloat4.Text = (String.Format("{0:0.00}", misura)) + " OHM"
             End If

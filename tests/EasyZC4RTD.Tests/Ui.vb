@@ -24,8 +24,13 @@ Public Class Ui
         End Get
     End Property
 
+    Public Shared ReadOnly ProgramFolder As String = AppDomain.CurrentDomain.BaseDirectory
+
     ''' <summary>Starts the program's main form through the program's own start.</summary>
     Public Sub New()
+        ' Under the test host Application.ExecutablePath is the host's, so the defaults file is
+        ' taken from beside the program's own exe, where the build puts it.
+        Procedura_guidata.default_ini = Path.Combine(ProgramFolder, "default.zC4rtd")
         Dim app As New EasyZC4RTD.My.MyApplication()
         app.GetType().GetMethod("OnCreateMainForm", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(app, Nothing)
         Form = CType(app.GetType().GetProperty("MainForm", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(app), Procedura_guidata)
