@@ -119,7 +119,7 @@ Partial Public Class Procedura_guidata
 
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         ' With no saved directory, the default is an empty string, so the dialog opens without a
         ' preselected folder. The choice is written back only when the user confirms with OK.
         wkdir = INI_LEGGI(inifile, sezGenerale, keyWkDir, "")

@@ -63,6 +63,17 @@ Public Class Ui
         Loop
     End Sub
 
+    ''' <summary>Answers a file dialog with this full path.</summary>
+    Public Shared Sub AnswerFile(ByVal dialog As Form, ByVal fileName As String)
+        dialog.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+        dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+    End Sub
+
+    ''' <summary>The folder a file dialog opened in.</summary>
+    Public Shared Function DialogFolder(ByVal dialog As Form) As String
+        Return dialog.Controls.OfType(Of ComboBox).First(Function(c) c.GetType().Name = "DirComboBox").Text
+    End Function
+
     Private Sub answerer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles answerer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Visible OrElse f Is Form Then Continue For
