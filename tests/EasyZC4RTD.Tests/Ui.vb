@@ -46,9 +46,10 @@ Public Class Ui
         End Get
     End Property
 
-    ''' <summary>Clicks a button as the user does, then lets the form work.</summary>
+    ''' <summary>Clicks a button as the user does, focus first, then lets the form work.</summary>
     Public Sub Click(ByVal b As Button)
         Assert.True(b.Enabled, b.Name & " is disabled")
+        b.Select()
         b.PerformClick()
         Application.DoEvents()
     End Sub
