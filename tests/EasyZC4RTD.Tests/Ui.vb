@@ -31,6 +31,9 @@ Public Class Ui
         ' Under the test host Application.ExecutablePath is the host's, so the defaults file is
         ' taken from beside the program's own exe, where the build puts it.
         Procedura_guidata.default_ini = Path.Combine(ProgramFolder, "default.zC4rtd")
+        ' Mono's file dialogs hang when the folder they used last is gone: in the tests' own home
+        ' they start afresh.
+        File.Delete(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".mono", "mwf_config"))
         Dim app As New EasyZC4RTD.My.MyApplication()
         app.GetType().GetMethod("OnCreateMainForm", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(app, Nothing)
         Form = CType(app.GetType().GetProperty("MainForm", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(app), Procedura_guidata)
