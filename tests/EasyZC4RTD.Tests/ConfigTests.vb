@@ -16,6 +16,15 @@ Public Class ConfigTests
         Assert.Same(ui.Form.TabPage2, ui.Page)
     End Sub
 
+    ''' <summary>Offline, Modify configuration, Load from file, answered with cfg.</summary>
+    Private Sub LoadFile(ByVal ui As Ui, ByVal cfg As String)
+        ui.Click(ui.Form.btnAvanti)
+        ui.Click(ui.Form.btnOffline)
+        ui.Click(ui.Form.btnModCfg)
+        ui.OnDialog = Sub(d) Ui.AnswerFile(d, cfg)
+        ui.Click(ui.Form.btnLoadFile)
+    End Sub
+
     <Fact>
     Public Sub NewConfiguration_LoadsDefaultsAndAppliesPageRules()
         Using ui As New Ui()
@@ -80,11 +89,7 @@ Public Class ConfigTests
 
         Using ui As New Ui()
             Dim f = ui.Form
-            ui.Click(f.btnAvanti)
-            ui.Click(f.btnOffline)
-            ui.Click(f.btnModCfg)
-            ui.OnDialog = Sub(d) Ui.AnswerFile(d, cfg)
-            ui.Click(f.btnLoadFile)
+            LoadFile(ui, cfg)
             Assert.Empty(ui.Messages)
             Assert.Same(f.TabPage29, ui.Page)
             Assert.Equal({1, 0, 1, 1}, {f.ComboBoxTipo1.SelectedIndex, f.ComboBoxTipo2.SelectedIndex, f.ComboBoxTipo3.SelectedIndex, f.ComboBoxTipo4.SelectedIndex})
@@ -102,11 +107,7 @@ Public Class ConfigTests
         Dim cfg As String = Path.Combine(folder, "b.zc4rtd")
         File.WriteAllLines(cfg, File.ReadAllLines(Path.Combine(Ui.ProgramFolder, "default.zC4rtd")).Where(Function(l) Not l.StartsWith("FAIL VAULT INPUT4")))
         Using ui As New Ui()
-            ui.Click(ui.Form.btnAvanti)
-            ui.Click(ui.Form.btnOffline)
-            ui.Click(ui.Form.btnModCfg)
-            ui.OnDialog = Sub(d) Ui.AnswerFile(d, cfg)
-            ui.Click(ui.Form.btnLoadFile)
+            LoadFile(ui, cfg)
             Assert.Equal(R.ErrLoadFile, ui.Messages(0))
             Assert.Same(ui.Form.TabPage28, ui.Page)
         End Using
