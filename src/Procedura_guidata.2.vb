@@ -19,6 +19,10 @@ Partial Public Class Procedura_guidata
 #Region " Gestione eventi del Wizard"
     '''<summary>Salva configurazione verso file ini</summary>
     Private Sub btnSaveCfgFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveCfgFile.Click
+        ' The keys go to a new empty temporary file, which replaces the chosen file only once every
+        ' key is written: no key from an earlier file with the same name survives, and a failed
+        ' save leaves that file as it was.
+        Dim myCfgFile As String = Path.GetTempFileName()
         Try
             Dim sf As New SaveFileDialog
             sf.Title = My.Resources.SelSaveFile
@@ -26,15 +30,6 @@ Partial Public Class Procedura_guidata
             sf.Filter = "(*.zc4rtd) | *.zc4rtd"
             ' On Cancel nothing is written and any existing file is left as it was.
             If sf.ShowDialog() = DialogResult.OK Then
-                Dim myCfgFile As String = sf.FileName
-                ' Deleting and recreating the file leaves it empty, so no key from an earlier file
-                ' with the same name survives.
-                If File.Exists(myCfgFile) Then
-                    File.Delete(myCfgFile)
-                End If
-                ' Create returns an open FileStream. Closing it at once releases the handle before
-                ' the writes start.
-                File.Create(myCfgFile).Close()
 
                 ' SEZIONE MODBUS
                 INI_SCRIVI(myCfgFile, sezMain, KeyInputType1, encodeCmb(ComboBoxTipo1))
@@ -82,9 +77,12 @@ Partial Public Class Procedura_guidata
                 INI_SCRIVI(myCfgFile, sezMain, keyModAddr, NumericUpDownModbusNewAddr.Value)
                 INI_SCRIVI(myCfgFile, sezMain, keyModBaud, encodeCmb(ComboBoxNewBaud))
 
+                File.Copy(myCfgFile, sf.FileName, True)
             End If
         Catch ex As Exception
             visualizzaMsgErrore(My.Resources.ErrSaveFile, ex)
+        Finally
+            File.Delete(myCfgFile)
         End Try
     End Sub
 

@@ -87,6 +87,32 @@ Public Class ConfigTests
         Assert.Contains("LED FAIL INPUT2=1", text)
         Assert.Contains("INPUT2 TYPE=Disabled,0", text)
 
+        ' Without the defaults file the channel lists stay unselected: saving over the file fails
+        ' and leaves it as it was.
+        Using ui As New Ui()
+            Procedura_guidata.default_ini = Path.Combine(folder, "missing.zC4rtd")
+            NewConfiguration(ui)
+            For i = 1 To 5
+                ui.Click(ui.Form.btnAvanti)
+            Next
+            ui.Messages.Clear()
+            ' The file dialog asks before it overwrites, so it is answered outside the answerer's
+            ' tick, once, and the question with OK.
+            Dim answered As Boolean = False
+            ui.OnDialog = Sub(d)
+                              Dim ok = d.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "OK")
+                              If ok IsNot Nothing Then
+                                  ok.PerformClick()
+                              ElseIf Not answered Then
+                                  answered = True
+                                  d.BeginInvoke(Sub() Ui.AnswerFile(d, cfg))
+                              End If
+                          End Sub
+            ui.Click(ui.Form.btnSaveCfgFile)
+            Assert.Equal(R.ErrSaveFile, ui.Messages(0))
+        End Using
+        Assert.Equal(text, File.ReadAllLines(cfg))
+
         Using ui As New Ui()
             Dim f = ui.Form
             LoadFile(ui, cfg)
