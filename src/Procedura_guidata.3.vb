@@ -331,10 +331,10 @@ Partial Public Class Procedura_guidata
             Dim sBaud As String = cmbModbusBaud.Items(cmbModbusBaud.SelectedIndex)
             sBaud = sBaud.Substring(0, sBaud.IndexOf(" "))
             Dim nPar As Parity
-            ' Here index 1 maps to Even and any other non-zero index to Odd.
+            ' Index 0 is None, index 2 Even, and any other index Odd, as in sendModbus.
             If cmbModbusParity.SelectedIndex = 0 Then
                 nPar = Parity.None
-            ElseIf cmbModbusParity.SelectedIndex = 1 Then
+            ElseIf cmbModbusParity.SelectedIndex = 2 Then
                 nPar = Parity.Even
             Else
                 nPar = Parity.Odd

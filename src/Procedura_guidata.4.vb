@@ -171,9 +171,10 @@ Partial Public Class Procedura_guidata
     Private Sub checkVersione()
         Dim ver As System.Version = Nothing
         Dim url As String = ""
+        Dim xmlr As XmlTextReader = Nothing
         Try
             Dim path As String = INI_LEGGI(inifile, sezGenerale, keyUpdate, "")
-            Dim xmlr As XmlTextReader = New XmlTextReader(path)
+            xmlr = New XmlTextReader(path)
             ' With no resolver, the reader does not fetch external resources such as DTDs while
             ' reading the update file.
             xmlr.XmlResolver = Nothing
@@ -214,6 +215,8 @@ Partial Public Class Procedura_guidata
                 visualizzaMsg(My.Resources.versioneAggiornata)
             End If
         Catch ex As Exception
+            ' A file that fails partway is closed here as well.
+            If xmlr IsNot Nothing Then xmlr.Close()
             visualizzaMsgErrore(My.Resources.Aggiornamento, ex)
         End Try
     End Sub

@@ -527,7 +527,7 @@ Partial Public Class Procedura_guidata
             If (res.Length = 1) Then
                 fw = res(0)
                 ' Releases below 1128 are refused. Both outcomes close the port, and a reply of
-                ' any other length falls through to False.
+                ' any other length falls through to False, which closes it too.
                 If res(0) < 1128 Then
                     mCom.Serial_Close()
                     Return False
@@ -542,6 +542,7 @@ Partial Public Class Procedura_guidata
             End If
             Return False
         End Try
+        mCom.Serial_Close()
         Return False
     End Function
 
