@@ -1,4 +1,4 @@
-Imports Controlli
+Imports EasyZC4RTD.Controlli
 Imports System.IO
 
 '''<summary>Questa classe ha il compito di effettuare un wizard di

@@ -1,6 +1,0 @@
-Imports EasyZC4RTD.Controlli
-
-Partial Class Procedura_guidata
-    Inherits System.Windows.Forms.Form
-
-End Class
