@@ -530,7 +530,7 @@ Partial Public Class Procedura_guidata
             ' fault bits run &H800 to &H100 and channel fault bits &H80 to &H10, for channels 1 to
             ' 4.
             w = mRtu.Read_Holding_Registers(&H6, 1)
-            Dim gg As Integer = w(0)
+            Dim guasti As Integer = w(0)
 
             ReDim w(0 To 12)
             w = mRtu.Read_Holding_Registers(&H12D, 12)
@@ -544,12 +544,12 @@ Partial Public Class Procedura_guidata
                 PictureBoxGuastoCanale1.BackgroundImage = My.Resources.led_spento
             Else
                 gboxIN1.Enabled = True
-                If (gg And &H800) = 0 Then
+                If (guasti And &H800) = 0 Then
                     PictureBoxGuastoSensore1.BackgroundImage = My.Resources.led_spento
                 Else
                     PictureBoxGuastoSensore1.BackgroundImage = My.Resources.led_acceso
                 End If
-                If (gg And &H80) = 0 Then
+                If (guasti And &H80) = 0 Then
                     PictureBoxGuastoCanale1.BackgroundImage = My.Resources.led_spento
                 Else
                     PictureBoxGuastoCanale1.BackgroundImage = My.Resources.led_acceso
@@ -576,12 +576,12 @@ Partial Public Class Procedura_guidata
                 PictureBoxGuastoCanale2.BackgroundImage = My.Resources.led_spento
             Else
                 gboxIN2.Enabled = True
-                If (gg And &H400) = 0 Then
+                If (guasti And &H400) = 0 Then
                     PictureBoxGuastoSensore2.BackgroundImage = My.Resources.led_spento
                 Else
                     PictureBoxGuastoSensore2.BackgroundImage = My.Resources.led_acceso
                 End If
-                If (gg And &H40) = 0 Then
+                If (guasti And &H40) = 0 Then
                     PictureBoxGuastoCanale2.BackgroundImage = My.Resources.led_spento
                 Else
                     PictureBoxGuastoCanale2.BackgroundImage = My.Resources.led_acceso
@@ -606,12 +606,12 @@ Partial Public Class Procedura_guidata
                 PictureBoxGuastoCanale3.BackgroundImage = My.Resources.led_spento
             Else
                 gboxIN3.Enabled = True
-                If (gg And &H200) = 0 Then
+                If (guasti And &H200) = 0 Then
                     PictureBoxGuastoSensore3.BackgroundImage = My.Resources.led_spento
                 Else
                     PictureBoxGuastoSensore3.BackgroundImage = My.Resources.led_acceso
                 End If
-                If (gg And &H20) = 0 Then
+                If (guasti And &H20) = 0 Then
                     PictureBoxGuastoCanale3.BackgroundImage = My.Resources.led_spento
                 Else
                     PictureBoxGuastoCanale3.BackgroundImage = My.Resources.led_acceso
@@ -635,12 +635,12 @@ Partial Public Class Procedura_guidata
                 PictureBoxGuastoCanale4.BackgroundImage = My.Resources.led_spento
             Else
                 gboxIN4.Enabled = True
-                If (gg And &H100) = 0 Then
+                If (guasti And &H100) = 0 Then
                     PictureBoxGuastoSensore4.BackgroundImage = My.Resources.led_spento
                 Else
                     PictureBoxGuastoSensore4.BackgroundImage = My.Resources.led_acceso
                 End If
-                If (gg And &H10) = 0 Then
+                If (guasti And &H10) = 0 Then
                     PictureBoxGuastoCanale4.BackgroundImage = My.Resources.led_spento
                 Else
                     PictureBoxGuastoCanale4.BackgroundImage = My.Resources.led_acceso

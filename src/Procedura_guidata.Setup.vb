@@ -119,7 +119,7 @@ Partial Public Class Procedura_guidata
 
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub WorkDirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WorkDirToolStripMenuItem.Click
         ' With no saved directory, the default is an empty string, so the dialog opens without a
         ' preselected folder. The choice is written back only when the user confirms with OK.
         wkdir = INI_LEGGI(inifile, sezGenerale, keyWkDir, "")
@@ -146,7 +146,7 @@ Partial Public Class Procedura_guidata
         showHelp()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHome.Click
+    Private Sub ButtonHome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHome.Click
         ' All timers are stopped before returning home, so no pending tick can change the port
         ' list or the state afterwards.
         Timer4.Stop() ' stop the timer

@@ -77,7 +77,7 @@ Public Class MenuTests
                               CType(owner, FolderBrowserDialog).SelectedPath = chosen
                               d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
                           End Sub
-            ui.Form.ToolStripMenuItem1.PerformClick()
+            ui.Form.WorkDirToolStripMenuItem.PerformClick()
             Assert.Equal(chosen, INI_LEGGI(Ui.SettingsFile, "GENERAL", "WORKING DIR", ""))
             Dim opened As String = Nothing
             ui.OnDialog = Sub(d)
