@@ -12,7 +12,6 @@ Partial Public Class Procedura_guidata
     ''' </summary>
     Public Function sendModbus(ByRef pBar1 As ProgressBar, Optional ByVal sh As Boolean = True) As Boolean
         Try
-            'diciottobis
             If mCom.Serial_isOpen Then mCom.Serial_Close()
             ' Baud items must start with the number followed by a space. An item with no space
             ' makes Substring throw, which lands in the Catch as a send error.
@@ -33,13 +32,13 @@ Partial Public Class Procedura_guidata
             mCom.Serial_Open(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), CInt(sBaud), nPar, 8, StopBits.One, 300, Handshake.None)
 
             mRtu.Modbus_setSerial(mCom)
-            mRtu.nRetry = 3   'in teoria � gia' 3 di default
+            mRtu.nRetry = 3   'in teoria e' gia' 3 di default
             ' The whole sequence addresses the device at numModbusAddr, including the writes made
             ' after the new address has been sent.
             mRtu.Address = numModbusAddr.Value
-            mRtu.Timeout = 1000   'in teoria � gia' 300 di default
+            mRtu.Timeout = 1000   'in teoria e' gia' 300 di default
 
-            '9 scrivo nuovo indirizzo e Baud rate (registri 33 e 34)
+            ' scrivo nuovo indirizzo e Baud rate (registri 33 e 34)
             Dim wBuf(0 To -1) As Integer
             Dim bRet(0 To -1) As Byte
             ReDim wBuf(0 To 2)
@@ -326,7 +325,6 @@ Partial Public Class Procedura_guidata
     ''' </summary>
     Private Function receiveModbus() As Boolean
         Try
-            'diciottobis
             If mCom.Serial_isOpen Then mCom.Serial_Close()
             Dim sBaud As String = cmbModbusBaud.Items(cmbModbusBaud.SelectedIndex)
             sBaud = sBaud.Substring(0, sBaud.IndexOf(" "))
@@ -343,7 +341,7 @@ Partial Public Class Procedura_guidata
             mCom.Serial_Open(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), CInt(sBaud), nPar, 8, StopBits.One, 300, Handshake.None)
 
             mRtu.Modbus_setSerial(mCom)
-            mRtu.nRetry = 3   'in teoria � gia' 3 di default
+            mRtu.nRetry = 3   'in teoria e' gia' 3 di default
             mRtu.Address = numModbusAddr.Value
             mRtu.Timeout = 300
             Dim w() As Integer = New Integer(0 To -1) {}
@@ -444,7 +442,6 @@ Partial Public Class Procedura_guidata
             btnIndietro.Enabled = False
             btnAvanti.Enabled = True
 
-            'diciottoquater
             cmbModbusParity.SelectedIndex = 0
             cmbModbusBaud.SelectedIndex = 0
             Timer2_action()
@@ -503,9 +500,9 @@ Partial Public Class Procedura_guidata
             End If
             mCom.Serial_Open(cmbModbusCom.Items(cmbModbusCom.SelectedIndex), CInt(sBaud), nPar, 8, StopBits.One, 300, Handshake.None)
             mRtu.Modbus_setSerial(mCom)
-            mRtu.nRetry = 3   'in teoria � gia' 3 di default
+            mRtu.nRetry = 3   'in teoria e' gia' 3 di default
             mRtu.Address = numModbusAddr.Value
-            mRtu.Timeout = 1000   'in teoria � gia' 300 di default
+            mRtu.Timeout = 1000   'in teoria e' gia' 300 di default
 
             ' When checkConnected reports false for the form's port, speed, parity and address,
             ' the timer stops and the form returns to the not-connected state.
@@ -524,7 +521,6 @@ Partial Public Class Procedura_guidata
             pBarReading.Value = 0
 
 
-            'uno + 0.5
             ReDim w(0 To 1)
             ' The status word is read once per tick, so all lamps come from one snapshot. Sensor
             ' fault bits run &H800 to &H100 and channel fault bits &H80 to &H10, for channels 1 to
@@ -567,7 +563,6 @@ Partial Public Class Procedura_guidata
             ' The raw register is printed without scaling, so 125 shows as 125.00 mOHM.
             TextBoxResistenzaFilo1.Text = (String.Format("{0:0.00}", w(3))) + " mOHM"
 
-            'due
             ReDim w(0 To 12)
             w = mRtu.Read_Holding_Registers(&H191, 12)
             If w(11) = 0 Then
@@ -597,7 +592,6 @@ Partial Public Class Procedura_guidata
 
             pBarReading.Value = 40
 
-            'quattro
             ReDim w(0 To 12)
             w = mRtu.Read_Holding_Registers(&H1F5, 12)
             If w(11) = 0 Then
@@ -626,7 +620,6 @@ Partial Public Class Procedura_guidata
             TextBoxResistenzaFilo3.Text = (String.Format("{0:0.00}", w(3))) + " mOHM"
             pBarReading.Value = 60
 
-            'cinque
             ReDim w(0 To 12)
             w = mRtu.Read_Holding_Registers(&H259, 12)
             If w(11) = 0 Then
