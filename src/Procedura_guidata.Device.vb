@@ -39,9 +39,7 @@ Partial Public Class Procedura_guidata
             mRtu.Timeout = 1000   'in teoria e' gia' 300 di default
 
             ' scrivo nuovo indirizzo e Baud rate (registri 33 e 34)
-            Dim wBuf(0 To -1) As Integer
-            Dim bRet(0 To -1) As Byte
-            ReDim wBuf(0 To 2)
+            Dim wBuf(0 To 2) As Integer
             ' Registers 33 and 34 (&H21, &H22) take the new address and the ComboBoxNewBaud index
             ' as the baud code, so that combo's item order must match the device codes. Only two
             ' of the three slots are sent.
@@ -266,8 +264,7 @@ Partial Public Class Procedura_guidata
     ''' </summary>
     Private Sub setFloat(ByRef reply() As Integer, ByVal ind As Integer, ByVal s As Single)
 
-        Dim buffer As Byte()
-        buffer = BitConverter.GetBytes(s)
+        Dim buffer As Byte() = BitConverter.GetBytes(s)
         reply(ind + 1) = buffer(1) * 256 + buffer(0)
         reply(ind + 0) = buffer(3) * 256 + buffer(2)
 
@@ -344,58 +341,52 @@ Partial Public Class Procedura_guidata
             mRtu.nRetry = 3   'in teoria e' gia' 3 di default
             mRtu.Address = numModbusAddr.Value
             mRtu.Timeout = 300
-            Dim w() As Integer = New Integer(0 To -1) {}
+            Dim w() As Integer
             pBar2.Value = 10
 
             ' Every read below runs with this 600 ms timeout.
             mRtu.Timeout = 600
 
-            ReDim w(0 To 3 - 1)
             w = mRtu.Read_Holding_Registers(&H21, 2)
             If w.Length = 0 Then rcvModbusError(Nothing) : Return False
-            NumericUpDownModbusNewAddr.Value = CDec(w(0))
-            ComboBoxNewBaud.SelectedIndex = CInt(w(1))
+            NumericUpDownModbusNewAddr.Value = w(0)
+            ComboBoxNewBaud.SelectedIndex = w(1)
             pBar2.Value = 30
-            ReDim w(0 To 7 - 1)
             w = mRtu.Read_Holding_Registers(&H133, 6)
             If w.Length = 0 Then rcvModbusError(Nothing) : Return False
             ' Offset 5 is the enable flag: 0 selects the disabled entry, otherwise the type code
             ' w(0) is shifted one place past it.
             If w(5) = 0 Then ComboBoxTipo1.SelectedIndex = 0 Else ComboBoxTipo1.SelectedIndex = w(0) + 1
-            ComboBoxUnitaMisura1.SelectedIndex = CInt(w(1))
-            ComboBoxCompensazioneTerzoFilo1.SelectedIndex = CInt(w(2))
-            ComboBoxReiezioneFreqRete1.SelectedIndex = CInt(w(3))
-            ComboBoxFiltraggio1.SelectedIndex = CInt(w(4))
+            ComboBoxUnitaMisura1.SelectedIndex = w(1)
+            ComboBoxCompensazioneTerzoFilo1.SelectedIndex = w(2)
+            ComboBoxReiezioneFreqRete1.SelectedIndex = w(3)
+            ComboBoxFiltraggio1.SelectedIndex = w(4)
             pBar2.Value = 40
-            ReDim w(0 To 7 - 1)
             w = mRtu.Read_Holding_Registers(&H197, 6)
             If w.Length = 0 Then rcvModbusError(Nothing) : Return False
             If w(5) = 0 Then ComboBoxTipo2.SelectedIndex = 0 Else ComboBoxTipo2.SelectedIndex = w(0) + 1
-            ComboBoxUnitaMisura2.SelectedIndex = CInt(w(1))
-            ComboBoxCompensazioneTerzoFilo2.SelectedIndex = CInt(w(2))
-            ComboBoxReiezioneFreqRete2.SelectedIndex = CInt(w(3))
-            ComboBoxFiltraggio2.SelectedIndex = CInt(w(4))
+            ComboBoxUnitaMisura2.SelectedIndex = w(1)
+            ComboBoxCompensazioneTerzoFilo2.SelectedIndex = w(2)
+            ComboBoxReiezioneFreqRete2.SelectedIndex = w(3)
+            ComboBoxFiltraggio2.SelectedIndex = w(4)
             pBar2.Value = 50
-            ReDim w(0 To 7 - 1)
             w = mRtu.Read_Holding_Registers(&H1FB, 6)
             If w.Length = 0 Then rcvModbusError(Nothing) : Return False
             If w(5) = 0 Then ComboBoxTipo3.SelectedIndex = 0 Else ComboBoxTipo3.SelectedIndex = w(0) + 1
-            ComboBoxUnitaMisura3.SelectedIndex = CInt(w(1))
-            ComboBoxCompensazioneTerzoFilo3.SelectedIndex = CInt(w(2))
-            ComboBoxReiezioneFreqRete3.SelectedIndex = CInt(w(3))
-            ComboBoxFiltraggio3.SelectedIndex = CInt(w(4))
+            ComboBoxUnitaMisura3.SelectedIndex = w(1)
+            ComboBoxCompensazioneTerzoFilo3.SelectedIndex = w(2)
+            ComboBoxReiezioneFreqRete3.SelectedIndex = w(3)
+            ComboBoxFiltraggio3.SelectedIndex = w(4)
             pBar2.Value = 60
-            ReDim w(0 To 7 - 1)
             w = mRtu.Read_Holding_Registers(&H25F, 6)
             If w.Length = 0 Then rcvModbusError(Nothing) : Return False
             If w(5) = 0 Then ComboBoxTipo4.SelectedIndex = 0 Else ComboBoxTipo4.SelectedIndex = w(0) + 1
-            ComboBoxUnitaMisura4.SelectedIndex = CInt(w(1))
-            ComboBoxCompensazioneTerzoFilo4.SelectedIndex = CInt(w(2))
-            ComboBoxReiezioneFreqRete4.SelectedIndex = CInt(w(3))
-            ComboBoxFiltraggio4.SelectedIndex = CInt(w(4))
+            ComboBoxUnitaMisura4.SelectedIndex = w(1)
+            ComboBoxCompensazioneTerzoFilo4.SelectedIndex = w(2)
+            ComboBoxReiezioneFreqRete4.SelectedIndex = w(3)
+            ComboBoxFiltraggio4.SelectedIndex = w(4)
             pBar2.Value = 90
 
-            ReDim w(0 To 10 - 1)
             w = mRtu.Read_Holding_Registers(&H16, 9)
             If w.Length = 0 Then rcvModbusError(Nothing) : Return False
 
@@ -517,18 +508,16 @@ Partial Public Class Procedura_guidata
                 nuovaTab()
             End If
 
-            Dim w() As Integer = New Integer(0 To -1) {}
+            Dim w() As Integer
             pBarReading.Value = 0
 
 
-            ReDim w(0 To 1)
             ' The status word is read once per tick, so all lamps come from one snapshot. Sensor
             ' fault bits run &H800 to &H100 and channel fault bits &H80 to &H10, for channels 1 to
             ' 4.
             w = mRtu.Read_Holding_Registers(&H6, 1)
             Dim guasti As Integer = w(0)
 
-            ReDim w(0 To 12)
             w = mRtu.Read_Holding_Registers(&H12D, 12)
             ' In the 12-register live block, offset 11 at zero means the channel is off. Its group
             ' is then disabled and both lamps forced off, whatever the status bits say. Offsets
@@ -553,8 +542,7 @@ Partial Public Class Procedura_guidata
             End If
             pBarReading.Value = 20
 
-            Dim misura As Single
-            misura = getFloat(w, 1)
+            Dim misura As Single = getFloat(w, 1)
             If (w(7) = 0) Then
                 TextBoxMisuraFloat1.Text = (String.Format("{0:0.00}", misura)) + " °C"
             Else
@@ -563,7 +551,6 @@ Partial Public Class Procedura_guidata
             ' The raw register is printed without scaling, so 125 shows as 125.00 mOHM.
             TextBoxResistenzaFilo1.Text = (String.Format("{0:0.00}", w(3))) + " mOHM"
 
-            ReDim w(0 To 12)
             w = mRtu.Read_Holding_Registers(&H191, 12)
             If w(11) = 0 Then
                 gboxIN2.Enabled = False
@@ -592,7 +579,6 @@ Partial Public Class Procedura_guidata
 
             pBarReading.Value = 40
 
-            ReDim w(0 To 12)
             w = mRtu.Read_Holding_Registers(&H1F5, 12)
             If w(11) = 0 Then
                 gboxIN3.Enabled = False
@@ -620,7 +606,6 @@ Partial Public Class Procedura_guidata
             TextBoxResistenzaFilo3.Text = (String.Format("{0:0.00}", w(3))) + " mOHM"
             pBarReading.Value = 60
 
-            ReDim w(0 To 12)
             w = mRtu.Read_Holding_Registers(&H259, 12)
             If w(11) = 0 Then
                 gboxIN4.Enabled = False

@@ -373,8 +373,7 @@ Partial Public Class Procedura_guidata
     ''' stopping at the first reply. The result is always False.
     ''' </summary>
     Private Function ricercaOffline() As Boolean
-        Dim coms() As String = New String() {}
-        coms = mCom.Get_Serial()
+        Dim coms() As String = mCom.Get_Serial()
         Array.Sort(coms)
         Array.Reverse(coms)
 
@@ -476,8 +475,7 @@ Partial Public Class Procedura_guidata
             mRtu.Timeout = 300
             mRtu.Address = addr
 
-            Dim res As Integer() = New Integer() {}
-            res = mRtu.Read_Holding_Registers(0, 1)
+            Dim res As Integer() = mRtu.Read_Holding_Registers(0, 1)
 
             ' The device is identified by register 0 with a high byte of 27. Because "/" divides
             ' as floating point, only the exact value 6912 (27 * 256, low byte zero) passes.
@@ -519,10 +517,9 @@ Partial Public Class Procedura_guidata
             mRtu.Timeout = 800
             mRtu.Address = addr
 
-            Dim res As Integer() = New Integer() {}
             ' Register 1 holds the firmware release. fw is set before the check so the value is
             ' kept even when it is rejected.
-            res = mRtu.Read_Holding_Registers(1, 1)
+            Dim res As Integer() = mRtu.Read_Holding_Registers(1, 1)
 
             If (res.Length = 1) Then
                 fw = res(0)
